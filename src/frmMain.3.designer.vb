@@ -1,0 +1,54 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbxRevisions As System.Windows.Forms.ComboBox
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DiscoverToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSeperator As System.Windows.Forms.MenuStrip
+    Friend WithEvents ContextMenuDeviceButton As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConnectToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisconnectToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyMacroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteMacroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tblAdvancedPanels As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents DebugToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TestWindowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TestButtonToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClearButtonLabelsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblConnection As System.Windows.Forms.Label
+    Friend WithEvents lblButtonName As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmbxDeviceType As System.Windows.Forms.ComboBox
+    Friend WithEvents tblDeviceBorderArea As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblDeviceAnchor As System.Windows.Forms.Label
+    Friend WithEvents tblDeviceArea As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents LockPanelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnlockPanelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblDeviceTypeCaption As System.Windows.Forms.Label
+    Friend WithEvents SetMACToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblDeviceConnection As System.Windows.Forms.Label
+    Friend WithEvents lblDeviceDescription As System.Windows.Forms.Label
+    Friend WithEvents lblCommandBytes As System.Windows.Forms.Label
+    Friend WithEvents rchCommandBytes As System.Windows.Forms.RichTextBox
+    Friend WithEvents ClearMacroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewConfigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextMenuSpecificResponseFormat As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents HexToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DecimalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StringToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnHelpSpecificResponse As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtDelay As System.Windows.Forms.TextBox
+End Class
