@@ -204,7 +204,7 @@ Public Class RCDevice
                 ' The array grows by one per match. No match returns an empty array, never
                 ' Nothing.
                 ReDim Preserve GetButtonsByGroupID(GetButtonsByGroupID.Length)
-                GetButtonsByGroupID(GetButtonsByGroupID.Length - 1) = b
+                GetButtonsByGroupID.SetValue(b, GetButtonsByGroupID.Length - 1)
             End If
         Next
     End Function

@@ -7,7 +7,10 @@ Public Class Settings
 
         Public _state As FormWindowState
         Public _location As System.Drawing.Point
-        Public _size As System.Drawing.Size
+        ''' <summary>
+        ''' The designed size of the main window until a size is saved.
+        ''' </summary>
+        Public _size As System.Drawing.Size = New System.Drawing.Size(1082, 783)
 
         ''' <summary>
         ''' Clamps only negatives to zero, e.g. location (-8,-8) becomes (0,0); there is no upper

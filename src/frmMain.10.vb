@@ -386,6 +386,7 @@ Partial Public Class frmMain
 
         Me.tblDevice.AutoSize = True
         Me.pnlDevice.AutoSize = True
+        Me.pnlDevice.Size = Me.pnlDevice.GetPreferredSize(Size.Empty)
 
         Me.tblDeviceArea.AutoScroll = True
         Me.hsbDevice.Enabled = False

@@ -846,7 +846,7 @@ Partial Public Class frmMain
     ''' Two Nothing arrays count as equal, and Nothing never equals an array, even an empty one.
     ''' Otherwise, two arrays are equal when their lengths and every byte match.
     ''' </summary>
-    Private Function CompareCommandBytes(ByVal bytes1() As Byte, ByVal bytes2() As Byte) As Boolean
+    Friend Shared Function CompareCommandBytes(ByVal bytes1() As Byte, ByVal bytes2() As Byte) As Boolean
         If bytes1 Is Nothing And bytes2 Is Nothing Then
             Return True
         ElseIf bytes1 Is Nothing And Not bytes2 Is Nothing Then

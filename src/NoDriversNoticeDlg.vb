@@ -1,0 +1,5 @@
+''' <summary>
+''' Tells the user that the driver library is empty.
+''' </summary>
+Public Class NoDriversNoticeDlg
+End Class

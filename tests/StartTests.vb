@@ -1,0 +1,18 @@
+Imports System.Windows.Forms
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub StartShowsTheDefaultKeypadAndExitSavesTheWorkingFiles()
+        Dim folder As String = StartProgram()
+        Run(Sub()
+                Assert.Contains(Seen, Function(s) s.StartsWith("No Drivers"))
+                Assert.Equal("RC-8IR", Main().lblDeviceType.Text)
+                Assert.Equal(8, Main().currentConfig.deviceProps.GUI.Buttons.Count)
+                CloseProgram()
+            End Sub)
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "_Default2.cfg")))
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "Settings2.xml")))
+    End Sub
+
+End Class

@@ -1,0 +1,107 @@
+Imports System.Threading
+Imports System.Windows.Forms
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's windows on one UI thread, as the program does, and answers its modal
+''' dialogs and message boxes in the order the test queued the answers.
+''' </summary>
+Public Module Ui
+    Private marshal As Control
+    Private ReadOnly answers As New Queue(Of Action(Of Form))
+    ''' <summary>The caption and text of every dialog answered, oldest first.</summary>
+    Public ReadOnly Seen As New List(Of String)
+
+    Private Sub EnsureThread()
+        If marshal IsNot Nothing Then Return
+        Dim ready As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                marshal = New Control()
+                                marshal.CreateControl()
+                                Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+                                AddHandler timer.Tick, AddressOf AnswerDialog
+                                timer.Start()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub AnswerDialog(sender As Object, e As EventArgs)
+        If answers.Count = 0 Then Return
+        For Each f As Form In Application.OpenForms
+            If f.Modal AndAlso f.Visible AndAlso f.Enabled Then
+                Seen.Add(f.Text & ": " & MessageText(f))
+                answers.Dequeue()(f)
+                Return
+            End If
+        Next
+    End Sub
+
+    Private Function MessageText(f As Form) As String
+        Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(field Is Nothing, "", CStr(field.GetValue(f)))
+    End Function
+
+    ''' <summary>Queues answers: each closes the next modal dialog with that result.</summary>
+    Public Sub Reply(ParamArray results As DialogResult())
+        For Each r As DialogResult In results
+            answers.Enqueue(Sub(f) f.DialogResult = r)
+        Next
+    End Sub
+
+    ''' <summary>Queues an action that fills in and closes the next modal dialog.</summary>
+    Public Sub ReplyWith(action As Action(Of Form))
+        answers.Enqueue(action)
+    End Sub
+
+    ''' <summary>Runs action on the UI thread; dialogs it opens are answered from the queue.</summary>
+    Public Sub Run(action As Action)
+        EnsureThread()
+        Dim err As Exception = Nothing
+        marshal.Invoke(Sub()
+                           Try
+                               action()
+                           Catch ex As Exception
+                               err = ex
+                           End Try
+                       End Sub)
+        If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
+        Assert.True(answers.Count = 0, "unanswered: " & answers.Count)
+    End Sub
+
+    Public Function Main() As frmMain
+        Return Global.MeldaVia.My.MyProject.Forms.frmMain
+    End Function
+
+    ''' <summary>
+    ''' Starts the program on a working folder of its own, as after a first start.
+    ''' </summary>
+    Public Function StartProgram(Optional folder As String = Nothing) As String
+        folder = If(folder, NewFolder())
+        Run(Sub()
+                If Application.OpenForms.OfType(Of frmMain).Any() Then CloseProgram()
+                Global.MeldaVia.My.MyProject.Forms.WorkingDirectoryDlg.SetWorkingDirectory(folder)
+                If Not IO.File.Exists(IO.Path.Combine(folder, "Drivers2.xml")) Then Reply(DialogResult.OK)
+                Main().Show()
+                Application.DoEvents()
+            End Sub)
+        Return folder
+    End Function
+
+    ''' <summary>File > Exit, answering Yes.</summary>
+    Public Sub CloseProgram()
+        Reply(DialogResult.Yes)
+        Main().ExitToolStripMenuItem.PerformClick()
+    End Sub
+
+    Public Function NewFolder() As String
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "meldavia-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+End Module
