@@ -172,9 +172,9 @@ Partial Public Class frmMain
         Dim newValue As Integer
 
         ok = Int32.TryParse(txtResponseDelay.Text, newValue)
-        ' Accepted range is 0 to 999. Anything else, including text that does not parse, becomes
-        ' 1.
-        ok = ok And newValue >= 0 And newValue < 1000 ' 1 second
+        ' Accepted range is 0 to 255, the one byte the command keeps. Anything else, including
+        ' text that does not parse, becomes 1.
+        ok = ok And newValue >= 0 And newValue < 256
         If Not ok Then txtResponseDelay.Text = "1"
         UpdateCommandWithParametersQuiet(editCommand)
     End Sub

@@ -71,7 +71,7 @@ Public Module Ui
                            End Try
                        End Sub)
         If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
-        Assert.True(answers.Count = 0, "unanswered: " & answers.Count)
+        If answers.Count > 0 Then answers.Clear() : Assert.Fail("unanswered; seen: " & String.Join(" | ", Seen))
     End Sub
 
     Public Function Main() As frmMain
@@ -85,6 +85,11 @@ Public Module Ui
         folder = If(folder, NewFolder())
         Run(Sub()
                 If Application.OpenForms.OfType(Of frmMain).Any() Then CloseProgram()
+                ' As in a new process, the singletons start afresh and read the folder.
+                For Each t As Type In {GetType(Settings), GetType(Drivers), GetType(RCDevice), GetType(CommSocket)}
+                    t.GetProperty("_singleton", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.SetValue(Nothing, Nothing)
+                    t.GetField("_singleton", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.SetValue(Nothing, Nothing)
+                Next
                 Global.MeldaVia.My.MyProject.Forms.WorkingDirectoryDlg.SetWorkingDirectory(folder)
                 If Not IO.File.Exists(IO.Path.Combine(folder, "Drivers2.xml")) Then Reply(DialogResult.OK)
                 Main().Show()
@@ -103,5 +108,47 @@ Public Module Ui
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "meldavia-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Return folder
+    End Function
+End Module
+
+''' <summary>
+''' Reaches the main window's parts as the user does: its keypad buttons and its handlers.
+''' </summary>
+Public Module MainWindow
+    ''' <summary>The keypad button with this number.</summary>
+    Public Function Keypad(index As Integer) As Button
+        Return AllControls(Main()).OfType(Of Button)().First(Function(b) TypeOf b.Tag Is Globals.DeviceButtonGUI AndAlso CType(b.Tag, Globals.DeviceButtonGUI).Index = index AndAlso b.Parent IsNot Main().pnlButtonLighting)
+    End Function
+
+    Public Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ''' <summary>Calls one of the main window's own methods by name.</summary>
+    Public Function Invoke(name As String, ParamArray args As Object()) As Object
+        Dim m = GetType(frmMain).GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).First(Function(x) x.Name = name AndAlso x.GetParameters().Length = args.Length)
+        Try
+            Return m.Invoke(Main(), args)
+        Catch ex As Reflection.TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    ''' <summary>Types text into a box and leaves it, as the user does.</summary>
+    Public Sub Type(box As Control, text As String)
+        box.Text = text
+        Dim m = GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        m.Invoke(box, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Opens the keypad button's context menu, as a right-click does.</summary>
+    Public Sub OpenButtonMenu(index As Integer)
+        Dim menu As ContextMenuStrip = Main().ContextMenuDeviceButton
+        GetType(ContextMenuStrip).GetMethod("SetSourceControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(menu, {Keypad(index)})
+        menu.Show(Keypad(index), Drawing.Point.Empty)
+    End Sub
+
+    Public Function Commands() As List(Of Command)
+        Return Main().lstCommands.Items.Cast(Of Command)().ToList()
     End Function
 End Module
