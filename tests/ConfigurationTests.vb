@@ -30,4 +30,65 @@ Public Class ConfigurationTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' An older plain-XML file with a legacy type and eight buttons loads through the fallback.
+    ''' </summary>
+    <Fact>
+    Public Sub ALegacyPlainFileLoadsWithTheCurrentTypeAndAFullButtonList()
+        Dim file As String = IO.Path.Combine(NewFolder(), "old.cfg")
+        Dim old As New Configuration()
+        old.deviceProps.Type = Globals.DeviceTypes.RC8E
+        ReDim Preserve old.buttons(7)
+        old.buttons(2).name = "Screen"
+        Using w As New IO.StreamWriter(file)
+            Dim x As New System.Xml.Serialization.XmlSerializer(GetType(Configuration))
+            x.Serialize(w, old)
+        End Using
+        Dim loaded As Configuration = Nothing
+        Assert.True(Configuration.Load(loaded, file))
+        Assert.Equal(Globals.DeviceTypes.RC8IRE, loaded.deviceProps.Type)
+        Assert.Equal("Screen", loaded.buttons(2).name)
+        Assert.Equal(4, loaded.buttons(47).macros.Count)
+        Assert.Equal([Enum].GetNames(GetType(Globals.Ports)).Length, loaded.portMappings.Count)
+    End Sub
+
+    Private Shared Sub ChooseDeviceType(name As String)
+        ReplyWith(Sub(dlg)
+                      Dim list As ListBox = CType(dlg, DeviceTypeDlg).lstDeviceTypes
+                      list.SelectedIndex = list.FindStringExact(name)
+                      dlg.DialogResult = DialogResult.OK
+                  End Sub)
+        Main().btnChangeDeviceType.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub TheChosenDeviceTypeAndViewOptionsAreKeptAcrossARestart()
+        Dim folder As String = StartProgram()
+        Run(Sub()
+                ChooseDeviceType("RC-84")
+                Assert.Equal("RC-84", Main().lblDeviceType.Text)
+                Assert.Equal("Bank 1", Keypad(9).Controls(0).Text)
+                Assert.Contains(Main().treeSpecialMacros.Nodes.Cast(Of TreeNode)(), Function(n) CType(n.Tag, RCMacro).Type = Globals.MacroTypes.DIGITAL_IN)
+                Assert.Contains(Main().cmbxPorts.Items.Cast(Of Globals.PortMap)(), Function(p) p.portName = "IR_4")
+                Main().ShowDelayToolStripMenuItem.PerformClick()
+                Main().ShowResponseQueryingToolStripMenuItem.PerformClick()
+            End Sub)
+        StartProgram(folder)
+        Run(Sub()
+                Assert.Equal("RC-84", Main().lblDeviceType.Text)
+                Assert.False(Main().ShowDelayToolStripMenuItem.Checked)
+                Assert.True(Main().ShowResponseQueryingToolStripMenuItem.Checked)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AKeypadWiderThanTheViewScrolls()
+        StartProgram()
+        Run(Sub()
+                ChooseDeviceType("VP-23RC")
+                Assert.True(Main().hsbDevice.Enabled)
+                Assert.Equal(24, Main().currentConfig.deviceProps.ButtonsCount)
+            End Sub)
+    End Sub
+
 End Class

@@ -173,4 +173,49 @@ Public Class MacroEditingTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ButtonLightingStepsOnOffAndIsReset()
+        StartProgram()
+        Run(Sub()
+                Keypad(1).PerformClick()
+                AddCommands("lights")
+                Main().ShowButtonLightingToolStripMenuItem.PerformClick()
+                Dim led2 As Button = Main().pnlButtonLighting.Controls.OfType(Of Button)().First(Function(b) CType(b.Tag, Globals.DeviceButtonGUI).Index = 2)
+                led2.PerformClick()
+                Assert.Equal(2L, Commands()(0).LedsEnableFlag)
+                Assert.Equal(2L, Commands()(0).LedsStatusFlag)
+                led2.PerformClick()
+                Assert.Equal(0L, Commands()(0).LedsStatusFlag)
+                Main().btnResetButtonLighting.PerformClick()
+                Assert.Equal(0L, Commands()(0).LedsEnableFlag)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheResponseIsShownAsHexDecimalOrString()
+        StartProgram()
+        Run(Sub()
+                Keypad(1).PerformClick()
+                Main().cmbxSpecificResponse.Text = """OK"""
+                Main().HexToolStripMenuItem.PerformClick()
+                Assert.Equal("0x4F, 0x4B", Main().cmbxSpecificResponse.Text)
+                Main().DecimalToolStripMenuItem.PerformClick()
+                Assert.Equal("79, 75", Main().cmbxSpecificResponse.Text)
+                Main().StringToolStripMenuItem.PerformClick()
+                Assert.Equal("""OK""", Main().cmbxSpecificResponse.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClearButtonLabelsEmptiesEveryLabel()
+        StartProgram()
+        Run(Sub()
+                Keypad(2).PerformClick()
+                Main().txtButtonLabel.Text = "TV"
+                Reply(DialogResult.Yes)
+                Main().ClearButtonLabelsToolStripMenuItem.PerformClick()
+                Assert.Equal("", RCDevice.GetInstance().GetButton(1).GetLabel())
+            End Sub)
+    End Sub
+
 End Class
