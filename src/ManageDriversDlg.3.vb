@@ -711,7 +711,7 @@ Partial Public Class ManageDriversDlg
             Return
         End If
 
-        Me.txtCommandData.Text = ""
+        ClearCommandData()
     End Sub
 
     Private Sub LoadCurrentCommandData()
@@ -721,7 +721,7 @@ Partial Public Class ManageDriversDlg
 
         ' Only the serial list is read here. With no serial command selected the box is emptied.
         If (Me.lstSerialCommands.SelectedIndex = -1) Then
-            Me.txtCommandData.Text = ""
+            ClearCommandData()
             Return
         End If
 

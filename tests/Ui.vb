@@ -31,15 +31,38 @@ Public Module Ui
         ready.WaitOne()
     End Sub
 
+    Private waiting As Form
+    Private waitingSince As Date
+    Private unexpected As String
+
+    ''' <summary>
+    ''' Answers the top modal dialog from the queue; one nobody expected is closed after 5 s and
+    ''' reported, so that a test fails instead of hanging.
+    ''' </summary>
     Private Sub AnswerDialog(sender As Object, e As EventArgs)
-        If answers.Count = 0 Then Return
-        For Each f As Form In Application.OpenForms
-            If f.Modal AndAlso f.Visible AndAlso f.Enabled Then
-                Seen.Add(f.Text & ": " & MessageText(f))
-                answers.Dequeue()(f)
-                Return
-            End If
-        Next
+        Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f.Enabled)
+        If top Is Nothing Then Return
+        If answers.Count > 0 Then
+            Seen.Add(top.Text & ": " & MessageText(top))
+            ' Posted, so that dialogs the answer opens are answered by later ticks.
+            Dim answer As Action(Of Form) = answers.Dequeue()
+            waiting = top
+            waitingSince = Now.AddHours(1)
+            marshal.BeginInvoke(Sub()
+                                    Try
+                                        answer(top)
+                                    Catch ex As Exception
+                                        unexpected = ex.ToString()
+                                        top.DialogResult = DialogResult.Cancel
+                                    End Try
+                                End Sub)
+        ElseIf top IsNot waiting Then
+            waiting = top
+            waitingSince = Now
+        ElseIf (Now - waitingSince).TotalSeconds > 5 Then
+            unexpected = top.Text & ": " & MessageText(top)
+            top.DialogResult = DialogResult.Cancel
+        End If
     End Sub
 
     Private Function MessageText(f As Form) As String
@@ -59,6 +82,30 @@ Public Module Ui
         answers.Enqueue(action)
     End Sub
 
+    ''' <summary>Queues a name typed into the next GenericInputBox, then OK.</summary>
+    Public Sub ReplyText(text As String)
+        ReplyWith(Sub(f)
+                      CType(f, GenericInputBox).txtInput.Text = text
+                      f.DialogResult = DialogResult.OK
+                  End Sub)
+    End Sub
+
+    ''' <summary>Queues a file typed into the next open or save file dialog, then Open or Save.</summary>
+    Public Sub ReplyFile(file As String)
+        ReplyWith(Sub(f)
+                      Dim owner = f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).First(Function(x) GetType(CommonDialog).IsAssignableFrom(x.FieldType))
+                      Dim dialog As FileDialog = CType(owner.GetValue(f), FileDialog)
+                      Dim part = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+                      CType(part("fileNameComboBox"), ComboBox).Text = file
+                      CType(part("openSaveButton"), Button).PerformClick()
+                  End Sub)
+    End Sub
+
+    ''' <summary>Presses a key in a control, as typing does.</summary>
+    Public Sub Press(c As Control, key As Char)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(key)})
+    End Sub
+
     ''' <summary>Runs action on the UI thread; dialogs it opens are answered from the queue.</summary>
     Public Sub Run(action As Action)
         EnsureThread()
@@ -70,6 +117,10 @@ Public Module Ui
                                err = ex
                            End Try
                        End Sub)
+        If unexpected IsNot Nothing Then
+            err = New Exception("unexpected dialog " & unexpected, err)
+            unexpected = Nothing
+        End If
         If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
         If answers.Count > 0 Then answers.Clear() : Assert.Fail("unanswered; seen: " & String.Join(" | ", Seen))
     End Sub
