@@ -101,6 +101,11 @@ Public Module Ui
                   End Sub)
     End Sub
 
+    ''' <summary>Clicks a control with the left mouse button.</summary>
+    Public Sub ClickOn(c As Control)
+        GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+    End Sub
+
     ''' <summary>Presses a key in a control, as typing does.</summary>
     Public Sub Press(c As Control, key As Char)
         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(key)})
