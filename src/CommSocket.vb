@@ -596,7 +596,7 @@ Public Class CommSocket
       ' ============================================
       serverSocket.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.Broadcast, True)
 
-      serverEndpoint = New IPEndPoint(Parse("255.255.255.255"), 2243)
+      serverEndpoint = New IPEndPoint(Parse(Settings.GetInstance().discoverAddress), 2243)
 
       udpResult = serverSocket.SendTo(sendBuff, 0, sendBuff.Length, SocketFlags.None, serverEndpoint)
 
@@ -695,7 +695,7 @@ Public Class CommSocket
       ' ************************************************
       serverSocket.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.Broadcast, True)
 
-      serverEndpoint = New IPEndPoint(Parse("255.255.255.255"), 2243)
+      serverEndpoint = New IPEndPoint(Parse(Settings.GetInstance().discoverAddress), 2243)
 
       ' Initiate Broadcast Discovery Process
       udpResult = serverSocket.SendTo(sendBuff, 0, sendBuff.Length, SocketFlags.None, serverEndpoint)

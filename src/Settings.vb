@@ -50,6 +50,7 @@ Public Class Settings
     ''' </summary>
     Public expertMode As Integer
     Public discoverTimeout As Integer = 2 'Timeout in seconds for discovery
+    Public discoverAddress As String = "255.255.255.255" 'Address the discovery request is sent to
     Public window As New WindowSettings
     Public application As New ApplicationSettings
 

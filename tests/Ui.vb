@@ -9,7 +9,7 @@ Imports System.Windows.Forms
 ''' </summary>
 Public Module Ui
     Private marshal As Control
-    Private ReadOnly answers As New Queue(Of Action(Of Form))
+    Private ReadOnly answers As New Queue(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
     ''' <summary>The caption and text of every dialog answered, oldest first.</summary>
     Public ReadOnly Seen As New List(Of String)
 
@@ -17,6 +17,9 @@ Public Module Ui
         If marshal IsNot Nothing Then Return
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
+                                ' An exception in a handler is reported by the test instead of ending the thread.
+                                Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+                                AddHandler Application.ThreadException, Sub(s, e) unexpected = e.Exception.ToString()
                                 marshal = New Control()
                                 marshal.CreateControl()
                                 Dim timer As New Windows.Forms.Timer With {.Interval = 50}
@@ -42,10 +45,13 @@ Public Module Ui
     Private Sub AnswerDialog(sender As Object, e As EventArgs)
         Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f.Enabled)
         If top Is Nothing Then Return
-        If answers.Count > 0 Then
+        ' While the program waits in a loop of its own (a device exchange or a load), the user
+        ' waits too.
+        If InProgramLoop() Then Return
+        If answers.Count > 0 AndAlso answers.Peek().Item1(top) Then
             Seen.Add(top.Text & ": " & MessageText(top))
             ' Posted, so that dialogs the answer opens are answered by later ticks.
-            Dim answer As Action(Of Form) = answers.Dequeue()
+            Dim answer As Action(Of Form) = answers.Dequeue().Item2
             waiting = top
             waitingSince = Now.AddHours(1)
             marshal.BeginInvoke(Sub()
@@ -56,6 +62,8 @@ Public Module Ui
                                         top.DialogResult = DialogResult.Cancel
                                     End Try
                                 End Sub)
+        ElseIf answers.Count > 0 Then
+            Return
         ElseIf top IsNot waiting Then
             waiting = top
             waitingSince = Now
@@ -65,6 +73,17 @@ Public Module Ui
         End If
     End Sub
 
+    ''' <summary>Whether the program is inside a DoEvents loop of its own.</summary>
+    Private Function InProgramLoop() As Boolean
+        Dim frames = New StackTrace().GetFrames()
+        For i As Integer = 0 To frames.Length - 1
+            If frames(i).GetMethod().Name <> "DoEvents" Then Continue For
+            Dim caller = frames.Skip(i + 1).Select(Function(fr) fr.GetMethod()).FirstOrDefault(Function(m) m.Name <> "DoEvents")
+            If caller IsNot Nothing AndAlso caller.DeclaringType IsNot Nothing AndAlso caller.DeclaringType.Assembly Is GetType(frmMain).Assembly Then Return True
+        Next
+        Return False
+    End Function
+
     Private Function MessageText(f As Form) As String
         Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Return If(field Is Nothing, "", CStr(field.GetValue(f)))
@@ -73,13 +92,18 @@ Public Module Ui
     ''' <summary>Queues answers: each closes the next modal dialog with that result.</summary>
     Public Sub Reply(ParamArray results As DialogResult())
         For Each r As DialogResult In results
-            answers.Enqueue(Sub(f) f.DialogResult = r)
+            ReplyWith(Sub(f) f.DialogResult = r)
         Next
     End Sub
 
     ''' <summary>Queues an action that fills in and closes the next modal dialog.</summary>
     Public Sub ReplyWith(action As Action(Of Form))
-        answers.Enqueue(action)
+        ReplyWhen(Function(f) True, action)
+    End Sub
+
+    ''' <summary>Queues an action for the next modal dialog, run once ready is true of it.</summary>
+    Public Sub ReplyWhen(ready As Func(Of Form, Boolean), action As Action(Of Form))
+        answers.Enqueue(Tuple.Create(ready, action))
     End Sub
 
     ''' <summary>Queues a name typed into the next GenericInputBox, then OK.</summary>
@@ -142,14 +166,19 @@ Public Module Ui
         Run(Sub()
                 If Application.OpenForms.OfType(Of frmMain).Any() Then CloseProgram()
                 ' As in a new process, the singletons start afresh and read the folder.
-                For Each t As Type In {GetType(Settings), GetType(Drivers), GetType(RCDevice), GetType(CommSocket)}
-                    t.GetProperty("_singleton", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.SetValue(Nothing, Nothing)
-                    t.GetField("_singleton", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.SetValue(Nothing, Nothing)
+                For Each t As Type In {GetType(Settings), GetType(Drivers), GetType(RCDevice)}
+                    t.GetField("_singleton", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
                 Next
+                CommSocket.GetInstance().connection = New ConnectionDetails()
                 Global.MeldaVia.My.MyProject.Forms.WorkingDirectoryDlg.SetWorkingDirectory(folder)
                 If Not IO.File.Exists(IO.Path.Combine(folder, "Drivers2.xml")) Then Reply(DialogResult.OK)
                 Main().Show()
-                Application.DoEvents()
+                ' The start ends once the window is shown and its start-up notice answered.
+                Dim until As Date = Now.AddSeconds(10)
+                While answers.Count > 0 AndAlso Now < until
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(10)
+                End While
             End Sub)
         Return folder
     End Function
@@ -158,6 +187,30 @@ Public Module Ui
     Public Sub CloseProgram()
         Reply(DialogResult.Yes)
         Main().ExitToolStripMenuItem.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Runs work with the stand-in panel answering on 127.0.0.1, the address discovery is sent to.
+    ''' </summary>
+    Public Sub WithPanel(work As Action(Of RcPanel.PanelServer), Optional motherboard As Byte = 1, Optional type As Byte = 7)
+        Dim panel As New RcPanel.PanelServer With {.Name = "Hall A", .Motherboard = motherboard, .Type = type}
+        panel.Start()
+        Try
+            Settings.GetInstance().discoverAddress = "127.0.0.1"
+            Settings.GetInstance().discoverTimeout = 1
+            work(panel)
+        Finally
+            panel.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>Device > Connect... to address.</summary>
+    Public Sub ConnectTo(address As String)
+        ReplyWith(Sub(f)
+                      CType(f, ConnectDeviceDlg).iptxtAddress.IPaddress = address
+                      CType(f, ConnectDeviceDlg).OK_Button.PerformClick()
+                  End Sub)
+        Main().ConnectToolStripMenuItem1.PerformClick()
     End Sub
 
     Public Function NewFolder() As String
