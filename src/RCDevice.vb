@@ -529,7 +529,7 @@ Public Class RCDevice
         If commData Is Nothing Then Return Nothing
         ' Layout: 7 port, 8-32 description, 33-57 vendor, 58-82 device, 83-97 revision. Each
         ' string ends at 0, at 255 or at its field width.
-        If commData.Length < 97 Then Return Nothing
+        If commData.Length < 98 Then Return Nothing
         Dim strDescription As String = String.Empty
         Dim strDefaultDescription As String = String.Empty
         Dim strVendor As String = String.Empty
