@@ -15,4 +15,22 @@ Public Class StartTests
         Assert.True(IO.File.Exists(IO.Path.Combine(folder, "Settings2.xml")))
     End Sub
 
+    <Fact>
+    Public Sub ChangeWorkingDirectoryStoresTheFolderAndTheFilesGoThere()
+        StartProgram()
+        Dim other As String = NewFolder()
+        Run(Sub()
+                ReplyWith(Sub(f)
+                              Assert.Equal("Change working directory", CType(f, WorkingDirectoryDlg).lblTitle.Text)
+                              CType(f, WorkingDirectoryDlg).txtDirectory.Text = other
+                              CType(f, WorkingDirectoryDlg).OK_Button.PerformClick()
+                          End Sub)
+                Main().SetWorkingDirectoryToolStripMenuItem.PerformClick()
+                Assert.Equal(other, Main().GetWorkingDirectory())
+                CloseProgram()
+            End Sub)
+        Assert.True(IO.File.Exists(IO.Path.Combine(other, "_Default2.cfg")))
+        Assert.True(IO.File.Exists(IO.Path.Combine(other, "Settings2.xml")))
+    End Sub
+
 End Class

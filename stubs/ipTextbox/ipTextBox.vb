@@ -19,6 +19,7 @@ Namespace ipTextbox
                 Dim box As New TextBox With {.BorderStyle = BorderStyle.None, .MaxLength = 3, .Text = "0", .TextAlign = HorizontalAlignment.Center, .Tag = i}
                 AddHandler box.TextChanged, AddressOf OctetChanged
                 AddHandler box.KeyPress, AddressOf OctetKeyPress
+                AddHandler box.Enter, Sub(sender, e) CType(sender, TextBox).SelectAll()
                 octets(i) = box
                 Controls.Add(box)
                 If i < 3 Then Controls.Add(New Label With {.Text = ".", .AutoSize = True, .Tag = "dot"})
