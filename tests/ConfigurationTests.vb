@@ -68,7 +68,13 @@ Public Class ConfigurationTests
                 ChooseDeviceType("RC-84")
                 Assert.Equal("RC-84", Main().lblDeviceType.Text)
                 Assert.Equal("Bank 1", Keypad(9).Controls(0).Text)
-                Assert.Contains(Main().treeSpecialMacros.Nodes.Cast(Of TreeNode)(), Function(n) CType(n.Tag, RCMacro).Type = Globals.MacroTypes.DIGITAL_IN)
+                Main().tabsDevice.SelectedTab = Main().tabDeviceSpecialMacros
+                Dim digitalIn As TreeNode = Main().treeSpecialMacros.Nodes.Cast(Of TreeNode)().First(Function(n) CType(n.Tag, RCMacro).Type = Globals.MacroTypes.DIGITAL_IN)
+                Main().treeSpecialMacros.SelectedNode = digitalIn
+                Main().cmbDigitalInEvent.SelectedIndex = 1
+                Main().nudDigitalInMinTimeout.Value = 3
+                Assert.Equal(Globals.DigitalEvents.LOW_TO_HIGH, CType(digitalIn.Tag, RCMacro).DigitalEvent)
+                Assert.Equal(3, CType(digitalIn.Tag, RCMacro).DigitalTriggerTimeout)
                 Assert.Contains(Main().cmbxPorts.Items.Cast(Of Globals.PortMap)(), Function(p) p.portName = "IR_4")
                 Main().ShowDelayToolStripMenuItem.PerformClick()
                 Main().ShowResponseQueryingToolStripMenuItem.PerformClick()
