@@ -13,7 +13,7 @@ Public Class ConfigurationTests
                 f.txtButtonLabel.Text = "Beamer"
                 f.btnNew.PerformClick()
                 f.txtCommandDescription.Text = "Power on"
-                f.cmbxPorts.SelectedItem = f.cmbxPorts.Items.Cast(Of Globals.PortMap)().First(Function(p) p.portName = "RELAY_1")
+                f.cmbxPorts.SelectedItem = Port("RELAY_1")
                 Type(f.txtDelay, "2.5")
                 f.btnDuplicate.PerformClick()
                 Invoke("SaveConfiguration", file)

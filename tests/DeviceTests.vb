@@ -89,14 +89,14 @@ Public Class DeviceTests
                               Keypad(2).PerformClick()
                               f.txtButtonLabel.Text = "Beamer"
                               f.btnNew.PerformClick()
-                              f.cmbxPorts.SelectedItem = f.cmbxPorts.Items.Cast(Of Globals.PortMap)().First(Function(p) p.portName = "RELAY_1")
+                              f.cmbxPorts.SelectedItem = Port("RELAY_1")
                               Type(f.txtCommandDescription, "Screen down")
                               Type(f.txtDelay, "1.5")
                               f.tabsDevice.SelectedTab = f.tabDeviceSpecialMacros
                               Dim startup As TreeNode = f.treeSpecialMacros.Nodes(0)
                               f.treeSpecialMacros.SelectedNode = startup
                               f.btnNew.PerformClick()
-                              f.cmbxPorts.SelectedItem = f.cmbxPorts.Items.Cast(Of Globals.PortMap)().First(Function(p) p.portName = "RELAY_2")
+                              f.cmbxPorts.SelectedItem = Port("RELAY_2")
                               Type(f.txtCommandDescription, "Lights")
                               Reply(DialogResult.Yes)
                               ReplyWhen(Function(d) CType(d, ConfigurationTransferDlg).btnClose.Enabled, AddressOf CloseTransfer)

@@ -36,7 +36,7 @@ Public Class DriverManagerTests
                 Assert.True(IO.File.Exists(IO.Path.Combine(folder, "Drivers2.xml")))
                 Keypad(1).PerformClick()
                 Main().btnNew.PerformClick()
-                Main().cmbxPorts.SelectedItem = Main().cmbxPorts.Items.Cast(Of Globals.PortMap)().First(Function(p) p.portName = "RS232_1")
+                Main().cmbxPorts.SelectedItem = Port("RS232_1")
                 Main().cmbxVendors.SelectedIndex = Main().cmbxVendors.FindStringExact("Acme")
                 Main().cmbxDevices.SelectedIndex = 0
                 Main().cmbxRevisions.SelectedIndex = 0

@@ -5,10 +5,6 @@ Imports System.Windows.Forms
 ''' </summary>
 Public Class MacroEditingTests
 
-    Private Shared Function Port(name As String) As Globals.PortMap
-        Return Main().cmbxPorts.Items.Cast(Of Globals.PortMap)().First(Function(p) p.portName = name)
-    End Function
-
     Private Shared Sub AddCommands(ParamArray names As String())
         For Each n As String In names
             Main().btnNew.PerformClick()

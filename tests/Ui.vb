@@ -257,6 +257,11 @@ Public Module MainWindow
         menu.Show(Keypad(index), Drawing.Point.Empty)
     End Sub
 
+    ''' <summary>The entry of the command editor's port list for this port.</summary>
+    Public Function Port(name As String) As Globals.PortMap
+        Return Main().cmbxPorts.Items.Cast(Of Globals.PortMap)().First(Function(p) p.portName = name)
+    End Function
+
     Public Function Commands() As List(Of Command)
         Return Main().lstCommands.Items.Cast(Of Command)().ToList()
     End Function
