@@ -7,6 +7,8 @@ packages=$(dotnet nuget locals global-packages --list | sed 's/^[^:]*: *//')
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 work=$(mktemp -d)
 export MONO_IOMAP=all MONO_REGISTRY_PATH="$work/registry" HOME="$work/home"
+# The tftp and browser stand-ins, where Process.Start and xdg-open find them.
+export PATH="$PWD/stubs/tftp:$PATH" BROWSER="mono $PWD/stubs/browser/bin/Debug/net48/browser.exe"
 mkdir -p "$HOME"
 status=0
 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/MeldaVia.Tests.dll -noappdomain -xml "$work/results.xml" || status=$?

@@ -263,7 +263,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub CheckForUpdatesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("http://www.avcontrols.example/software/default.asp")
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            ' Mono's shell execute does not hand an address on to the desktop's URL opener; call it.
+            System.Diagnostics.Process.Start("xdg-open", "http://www.avcontrols.example/software/default.asp")
+        Else
+            System.Diagnostics.Process.Start("http://www.avcontrols.example/software/default.asp")
+        End If
     End Sub
 
     Private Sub ImportForeignDriversToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportForeignDriversToolStripMenuItem.Click

@@ -212,4 +212,51 @@ Public Class DeviceTests
                   End Sub)
     End Sub
 
+    <Fact>
+    Public Sub UpgradeAppletWritesMcDatToThePanelOverTftp()
+        StartProgram()
+        Dim applet As String = IO.Path.Combine(NewFolder(), "MC.DAT")
+        Dim content As Byte() = Text.Encoding.ASCII.GetBytes("WSD").Concat(Enumerable.Range(0, 1200).Select(Function(i) CByte(i Mod 251))).ToArray()
+        IO.File.WriteAllBytes(applet, content)
+        WithPanel(Sub(panel)
+                      Run(Sub()
+                              ConnectTo("127.0.0.1")
+                              ReplyFile(applet)
+                              Reply(DialogResult.OK)
+                              Main().UpgradeAppletToolStripMenuItem.PerformClick()
+                              Assert.Contains("Applet successfully loaded.", Seen.Last())
+                          End Sub)
+                      ' The program does not wait for tftp; the panel has the file once tftp ends.
+                      Dim until As Date = Now.AddSeconds(20)
+                      While Not panel.Files.ContainsKey("MC.DAT") AndAlso Now < until
+                          Threading.Thread.Sleep(100)
+                      End While
+                      Assert.Equal(content, panel.Files("MC.DAT"))
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UpgradeAppletRefusesAnotherNameOrAFileNotStartingWithWsd()
+        StartProgram()
+        Dim other As String = IO.Path.Combine(NewFolder(), "APPLET.DAT")
+        IO.File.WriteAllText(other, "WSD applet")
+        Dim wrong As String = IO.Path.Combine(NewFolder(), "mc.dat")
+        IO.File.WriteAllText(wrong, "WS")
+        WithPanel(Sub(panel)
+                      Run(Sub()
+                              ConnectTo("127.0.0.1")
+                              ReplyFile(other)
+                              Reply(DialogResult.OK)
+                              Main().UpgradeAppletToolStripMenuItem.PerformClick()
+                              Assert.Contains("The file must be <MC.DAT>", Seen.Last())
+                              ReplyFile(wrong)
+                              Reply(DialogResult.OK)
+                              Main().UpgradeAppletToolStripMenuItem.PerformClick()
+                              Assert.Contains("Invalid DAT file", Seen.Last())
+                          End Sub)
+                      Threading.Thread.Sleep(2000)
+                      Assert.Empty(panel.Files)
+                  End Sub)
+    End Sub
+
 End Class

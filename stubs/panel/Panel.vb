@@ -1,12 +1,14 @@
 ' Stand-in for an RC control panel, which this machine lacks. It speaks the panel's UDP protocol
 ' (port 2243, one reply datagram to each request) on a loopback address and keeps the state that
-' the configuration program writes, so that what the program writes it reads back.
+' the configuration program writes, so that what the program writes it reads back. It also takes
+' files written to it over TFTP (port 69), as an applet upgrade does, and keeps them.
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text
 
 Public Class PanelServer
     Public Const PanelPort As Integer = 2243
+    Public Const TftpPort As Integer = 69
 
     ' Identity
     Public Name As String = "RC Panel"
@@ -36,6 +38,8 @@ Public Class PanelServer
     ''' <summary>Learned IR captures by IR slot 1 to 8, read as the first command of buttons 1 to 8.</summary>
     Public ReadOnly IRCaptures As New Dictionary(Of Byte, Byte())
     Public ReadOnly Leds(31) As Byte
+    ''' <summary>Files written to the panel over TFTP, by name.</summary>
+    Public ReadOnly Files As New Dictionary(Of String, Byte())
     Public ReadOnly Log As New List(Of String)
 
     Private ReadOnly sockets As New List(Of UdpClient)
@@ -81,6 +85,73 @@ Public Class PanelServer
                                       End Sub)
         t.IsBackground = True
         t.Start()
+        ListenTftp(ip)
+    End Sub
+
+    ''' <summary>Takes TFTP write requests on address:69; each transfer runs on a port of its own.</summary>
+    Private Sub ListenTftp(ip As String)
+        Dim client As UdpClient
+        Try
+            client = New UdpClient(New IPEndPoint(IPAddress.Parse(ip), TftpPort))
+        Catch ex As SocketException
+            Write("no TFTP on " & ip & ":" & TftpPort & ": " & ex.Message)
+            Return
+        End Try
+        SyncLock sockets
+            sockets.Add(client)
+        End SyncLock
+        Dim t As New Threading.Thread(Sub()
+                                          While running
+                                              Try
+                                                  Dim from As New IPEndPoint(IPAddress.Any, 0)
+                                                  Dim request As Byte() = client.Receive(from)
+                                                  If request.Length > 2 AndAlso request(1) = 2 Then
+                                                      Dim transfer As New Threading.Thread(Sub() ReceiveFile(ip, from, ReadText(request, 2, request.Length - 2)))
+                                                      transfer.IsBackground = True
+                                                      transfer.Start()
+                                                  Else
+                                                      Dim refusal As Byte() = New Byte() {0, 5, 0, 4}.Concat(Text("Only writes are taken" & vbNullChar)).ToArray()
+                                                      client.Send(refusal, refusal.Length, from)
+                                                  End If
+                                              Catch ex As Exception
+                                                  If running Then Write("error: " & ex.Message)
+                                              End Try
+                                          End While
+                                      End Sub)
+        t.IsBackground = True
+        t.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Acknowledges the write request as block 0, then each data block; a block shorter than 512
+    ''' bytes is the last. A block sent again is acknowledged again and kept once.
+    ''' </summary>
+    Private Sub ReceiveFile(ip As String, peer As IPEndPoint, name As String)
+        Try
+            Using transfer As New UdpClient(New IPEndPoint(IPAddress.Parse(ip), 0))
+                transfer.Client.ReceiveTimeout = 5000
+                Dim data As New IO.MemoryStream
+                Dim block As Integer = 0
+                Dim last As Boolean = False
+                Do
+                    transfer.Send(New Byte() {0, 4, CByte((block >> 8) And 255), CByte(block And 255)}, 4, peer)
+                    If last Then Exit Do
+                    Dim from As New IPEndPoint(IPAddress.Any, 0)
+                    Dim packet As Byte() = transfer.Receive(from)
+                    If packet.Length >= 4 AndAlso packet(1) = 3 AndAlso packet(2) * 256 + packet(3) = ((block + 1) And &HFFFF) Then
+                        data.Write(packet, 4, packet.Length - 4)
+                        block += 1
+                        last = packet.Length < 4 + 512
+                    End If
+                Loop
+                SyncLock Me
+                    Files(name) = data.ToArray()
+                End SyncLock
+                Write(peer.ToString() & " -> " & ip & ": TFTP received " & name & ", " & data.Length & " bytes")
+            End Using
+        Catch ex As Exception
+            Write("TFTP write of " & name & " failed: " & ex.Message)
+        End Try
     End Sub
 
     Private Sub Write(line As String)
