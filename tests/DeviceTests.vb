@@ -227,10 +227,7 @@ Public Class DeviceTests
                               Assert.Contains("Applet successfully loaded.", Seen.Last())
                           End Sub)
                       ' The program does not wait for tftp; the panel has the file once tftp ends.
-                      Dim until As Date = Now.AddSeconds(20)
-                      While Not panel.Files.ContainsKey("MC.DAT") AndAlso Now < until
-                          Threading.Thread.Sleep(100)
-                      End While
+                      WaitFor(Function() panel.Files.ContainsKey("MC.DAT"))
                       Assert.Equal(content, panel.Files("MC.DAT"))
                   End Sub)
     End Sub

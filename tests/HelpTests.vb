@@ -28,10 +28,7 @@ Public Class HelpTests
         IO.File.Delete(log)
         StartProgram()
         Run(Sub() Main().CheckForUpdatesToolStripMenuItem.PerformClick())
-        Dim until As Date = Now.AddSeconds(20)
-        While Not IO.File.Exists(log) AndAlso Now < until
-            Threading.Thread.Sleep(100)
-        End While
+        WaitFor(Function() IO.File.Exists(log))
         Assert.Equal("http://www.avcontrols.example/software/default.asp", IO.File.ReadAllText(log).Trim())
     End Sub
 

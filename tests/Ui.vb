@@ -213,6 +213,14 @@ Public Module Ui
         Main().ConnectToolStripMenuItem1.PerformClick()
     End Sub
 
+    ''' <summary>Waits up to 20 s for work a stand-in does after the program has moved on.</summary>
+    Public Sub WaitFor(done As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(20)
+        While Not done() AndAlso Now < until
+            Thread.Sleep(100)
+        End While
+    End Sub
+
     Public Function NewFolder() As String
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "meldavia-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)

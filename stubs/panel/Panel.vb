@@ -60,31 +60,18 @@ Public Class PanelServer
         End SyncLock
     End Sub
 
-    ''' <summary>Answers requests on address:2243 on a thread of its own.</summary>
+    ''' <summary>Answers requests on address:2243, and takes TFTP writes on address:69.</summary>
     Private Sub Listen(ip As String)
         Dim client As New UdpClient(New IPEndPoint(IPAddress.Parse(ip), PanelPort))
-        SyncLock sockets
-            sockets.Add(client)
-        End SyncLock
         Write("listening on " & ip & ":" & PanelPort)
-        Dim t As New Threading.Thread(Sub()
-                                          While running
-                                              Try
-                                                  Dim from As New IPEndPoint(IPAddress.Any, 0)
-                                                  Dim request As Byte() = client.Receive(from)
-                                                  Dim reply As Byte()
-                                                  SyncLock Me
-                                                      Write(from.ToString() & " -> " & ip & ": " & If(request.Length > 1 AndAlso request(1) = 1, "set", "get") & " op " & If(request.Length > 3, request(3), -1) & ", " & request.Length & " bytes")
-                                                      reply = Answer(request)
-                                                  End SyncLock
-                                                  client.Send(reply, reply.Length, from)
-                                              Catch ex As Exception
-                                                  If running Then Write("error: " & ex.Message)
-                                              End Try
-                                          End While
-                                      End Sub)
-        t.IsBackground = True
-        t.Start()
+        Serve(client, Sub(request, from)
+                          Dim reply As Byte()
+                          SyncLock Me
+                              Write(from.ToString() & " -> " & ip & ": " & If(request.Length > 1 AndAlso request(1) = 1, "set", "get") & " op " & If(request.Length > 3, request(3), -1) & ", " & request.Length & " bytes")
+                              reply = Answer(request)
+                          End SyncLock
+                          client.Send(reply, reply.Length, from)
+                      End Sub)
         ListenTftp(ip)
     End Sub
 
@@ -97,6 +84,20 @@ Public Class PanelServer
             Write("no TFTP on " & ip & ":" & TftpPort & ": " & ex.Message)
             Return
         End Try
+        Serve(client, Sub(request, from)
+                          If request.Length > 2 AndAlso request(1) = 2 Then
+                              Dim transfer As New Threading.Thread(Sub() ReceiveFile(ip, from, ReadText(request, 2, request.Length - 2)))
+                              transfer.IsBackground = True
+                              transfer.Start()
+                          Else
+                              Dim refusal As Byte() = New Byte() {0, 5, 0, 4}.Concat(Text("Only writes are taken" & vbNullChar)).ToArray()
+                              client.Send(refusal, refusal.Length, from)
+                          End If
+                      End Sub)
+    End Sub
+
+    ''' <summary>Hands each datagram the socket receives to handle, on a thread of its own, until Stop.</summary>
+    Private Sub Serve(client As UdpClient, handle As Action(Of Byte(), IPEndPoint))
         SyncLock sockets
             sockets.Add(client)
         End SyncLock
@@ -104,15 +105,7 @@ Public Class PanelServer
                                           While running
                                               Try
                                                   Dim from As New IPEndPoint(IPAddress.Any, 0)
-                                                  Dim request As Byte() = client.Receive(from)
-                                                  If request.Length > 2 AndAlso request(1) = 2 Then
-                                                      Dim transfer As New Threading.Thread(Sub() ReceiveFile(ip, from, ReadText(request, 2, request.Length - 2)))
-                                                      transfer.IsBackground = True
-                                                      transfer.Start()
-                                                  Else
-                                                      Dim refusal As Byte() = New Byte() {0, 5, 0, 4}.Concat(Text("Only writes are taken" & vbNullChar)).ToArray()
-                                                      client.Send(refusal, refusal.Length, from)
-                                                  End If
+                                                  handle(client.Receive(from), from)
                                               Catch ex As Exception
                                                   If running Then Write("error: " & ex.Message)
                                               End Try
