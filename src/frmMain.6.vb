@@ -199,8 +199,8 @@ Partial Public Class frmMain
         strSelectedVendor = cmbxVendors.Text
         cmbxVendors.Items.Clear()
 
-        ' With no driver catalog the cascade still runs, so devices, revisions and commands are
-        ' emptied and disabled.
+        ' With no driver catalog, or no vendor for the selected port (below), the cascade still
+        ' runs, so devices, revisions and commands are emptied and disabled.
         If Drivers.GetInstance().GetVendors() Is Nothing Then
             RefreshDevices()
             Return
@@ -223,6 +223,8 @@ Partial Public Class frmMain
             ' first item.
             idx = Math.Max(0, idx)
             cmbxVendors.SelectedIndex = idx
+        Else
+            RefreshDevices()
         End If
     End Sub
 

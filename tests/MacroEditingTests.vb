@@ -25,6 +25,12 @@ Public Class MacroEditingTests
                 Main().btnCommandDown.PerformClick()
                 Main().btnDelete.PerformClick()
                 Assert.Equal({"c", "b"}, RCDevice.GetInstance().GetButton(0).GetCurrentMacro().GetCommands().Select(Function(c) c.Description))
+                ' Moved from a relay to a port with no drivers, a command keeps none of the relay's.
+                Main().lstCommands.SelectedIndex = 0
+                Main().cmbxPorts.SelectedItem = Port("RELAY_1")
+                Main().cmbxCommands.SelectedIndex = Main().cmbxCommands.FindStringExact("Close")
+                Main().cmbxPorts.SelectedItem = Port("IR_1")
+                Assert.Equal(New Object() {Nothing, ""}, New Object() {Commands()(0).Bytes, Commands()(0).DriverCommand})
             End Sub)
     End Sub
 
