@@ -272,9 +272,8 @@ Public Class CommSocket
   End Function
 
   ''' <summary>
-  ''' Re-sends the whole frame on every pass until at least one reply byte is queued or the
-  ''' timeout passes, so a device may receive the same request more than once. Reply bytes are
-  ''' left unread in the port buffer for ReceiveWaitCOM to collect.
+  ''' Sends the whole frame once, then waits until at least one reply byte is queued or the
+  ''' timeout passes. Reply bytes are left unread in the port buffer for ReceiveWaitCOM to collect.
   ''' </summary>
   Public Function SendWaitCOMWithReply(ByVal outputBytes() As Byte, ByVal timeoutMilliseconds As Long) As Boolean
 
@@ -284,8 +283,8 @@ Public Class CommSocket
     ' after the start.
     Dim endTime As Long = startTime + (timeoutMilliseconds * 10000)
 
+    If Not SendWaitCOM(outputBytes, timeoutMilliseconds) Then Return False
     Do
-      If Not SendWaitCOM(outputBytes, timeoutMilliseconds) Then Return False
       readBytes = _serialPort.BytesToRead
       If readBytes = 0 Then
         Thread.Sleep(1)
@@ -445,6 +444,7 @@ Public Class CommSocket
     ' ============================================
     connection._IPAddress = Parse(IPStr).ToString
     connection._UDPPort = DevicePort
+    If udpClientSocket IsNot Nothing Then udpClientSocket.Close()
     udpClientSocket = New UdpClient()
     udpClientSocket.Connect(New IPEndPoint(Parse(connection._IPAddress), connection._UDPPort))
 
@@ -506,9 +506,10 @@ Public Class CommSocket
           Return -3
         Else
           ReDim rBuff(serverSocket.Available - 1)
-          ' ReceiveFrom overwrites ipepAddress with the sender's endpoint, and the buffer is
-          ' sized to what was queued when it was polled.
-          udpResult = serverSocket.ReceiveFrom(rBuff, 0, serverSocket.Available, SocketFlags.None, ipepAddress)
+          ' ReceiveFrom overwrites ipepAddress with the sender's endpoint. The buffer is sized to
+          ' what was queued when it was polled, then cut to the one datagram received.
+          udpResult = serverSocket.ReceiveFrom(rBuff, 0, rBuff.Length, SocketFlags.None, ipepAddress)
+          ReDim Preserve rBuff(udpResult - 1)
           serverSocket.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.Broadcast, False)
         End If
       Else
@@ -612,7 +613,8 @@ Public Class CommSocket
           If serverSocket.Available > 0 Then
 
             ReDim recvBuff(serverSocket.Available - 1)
-            udpResult = serverSocket.ReceiveFrom(recvBuff, 0, serverSocket.Available, SocketFlags.None, serverEndpoint)
+            udpResult = serverSocket.ReceiveFrom(recvBuff, 0, recvBuff.Length, SocketFlags.None, serverEndpoint)
+            ReDim Preserve recvBuff(udpResult - 1)
 
             RaiseEvent DiscoverDeviceFound(RCDevice.GetInstance().CommDataToDeviceDetail(recvBuff))
 
@@ -712,7 +714,8 @@ Public Class CommSocket
           If serverSocket.Available > 0 Then
 
             ReDim recvBuff(serverSocket.Available - 1)
-            udpResult = serverSocket.ReceiveFrom(recvBuff, 0, serverSocket.Available, SocketFlags.None, serverEndpoint)
+            udpResult = serverSocket.ReceiveFrom(recvBuff, 0, recvBuff.Length, SocketFlags.None, serverEndpoint)
+            ReDim Preserve recvBuff(udpResult - 1)
 
             ReDim Preserve th_devices(index)
             th_devices(index) = RCDevice.GetInstance().CommDataToDeviceDetail(recvBuff)
