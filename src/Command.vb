@@ -497,8 +497,8 @@ Public Class Command
             Next j
         End If
 
-        TempData(Pos.CDA_LEDS0_ENABLE) = Me.LedsEnableFlag
-        TempData(Pos.CDA_LEDS0_STATUS) = Me.LedsStatusFlag
+        TempData(Pos.CDA_LEDS0_ENABLE) = Me.LedsEnableFlag And &HFF
+        TempData(Pos.CDA_LEDS0_STATUS) = Me.LedsStatusFlag And &HFF
 
         TempData(Pos.CDA_RESPONSE_LEN) = resBytesLen
         TempData(Pos.CDA_RESPONSE_DELAY) = Me.ResponseDelay
