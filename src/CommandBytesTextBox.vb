@@ -92,6 +92,7 @@ Public Class CommandBytesTextBox
             ' Re-renders the parsed bytes so the text shows exactly what will be sent, in the
             ' current format.
             Me.RefreshCommandBytes()
+            e.Handled = True
         End If
     End Sub
 
