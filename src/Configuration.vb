@@ -205,7 +205,7 @@ Public Class Configuration
         Return True
     End Function
 
-    Public Shared Function LoadDefault(ByVal config As Configuration) As Boolean
+    Public Shared Function LoadDefault(ByRef config As Configuration) As Boolean
         ' The current default file takes precedence over the old one when both exist.
         If IO.File.Exists(My.Forms.frmMain.defaultConfigFileName) Then
             Return Load(config, My.Forms.frmMain.defaultConfigFileName)
