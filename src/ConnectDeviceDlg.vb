@@ -81,13 +81,6 @@ Public Class ConnectDeviceDlg
         Me.originalCommunicationMethod = CommSocket.GetInstance().connection._CommunicationMethod
         Me.originalComPort = CommSocket.GetInstance().connection._ComPort
 
-        If (Me.originalCommunicationMethod = Globals.CommunicationMethods.Serial_COM) Then
-            Me.rbnSerial.Checked = True
-        Else
-            Me.rbnEthernet.Checked = True
-        End If
-
-
         Me.cmbComPorts.Items.Clear()
         For Each sPort As String In My.Computer.Ports.SerialPortNames
             ' Names like "COM3" give port 3; a bare "COM" or a non-numeric suffix is skipped.
@@ -110,6 +103,12 @@ Public Class ConnectDeviceDlg
                     Exit For
                 End If
             Next
+        End If
+
+        If (Me.originalCommunicationMethod = Globals.CommunicationMethods.Serial_COM) Then
+            Me.rbnSerial.Checked = True
+        Else
+            Me.rbnEthernet.Checked = True
         End If
     End Sub
 
