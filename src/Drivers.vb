@@ -453,6 +453,7 @@ Public Class Drivers
         Dim drvRevisions As List(Of Revision)
         Dim NumDrvDevices As Integer
         Dim NumDrvRevisions As Integer
+        Dim allWritten As Boolean = True
 
         For drvVendorIndex = 0 To Me.Vendors.Count - 1
             drvDevices = Me.Vendors(drvVendorIndex).GetDevices
@@ -479,7 +480,7 @@ Public Class Drivers
                                                 Me.Vendors(drvVendorIndex), _
                                                 drvDevices(drvDeviceIndex), _
                                                 drvRevisions(drvRevisionIndex))) Then
-
+                        allWritten = False
                     End If
 
                 Next drvRevisionIndex
@@ -488,8 +489,8 @@ Public Class Drivers
 
         Next drvVendorIndex
 
-        ' The results of the individual writes do not change this return value.
-        Return True
+        ' Returns False when any individual write failed.
+        Return allWritten
     End Function
 
     '-------------------------------------------------------------------------------
