@@ -96,6 +96,7 @@ Public Class DriversTreeDlg
                 If curDevice.HasCommandsOfType(_showIRNodes, _showSerialNodes) = False Then Continue For
                 ReDim Preserve nodesByDevice(0 To nodesByDevice.Length)
                 ReDim nodesByRevision(-1)
+                ReDim nodesByCommand(-1)
                 Dim revisionList As List(Of Globals.Revision)
                 If chkLatestRevision.Checked Then
                     ' add the latest revision only
