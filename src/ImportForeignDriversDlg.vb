@@ -202,7 +202,7 @@ Public Class ImportForeignDriversDlg
                     drv.Serial_DataBits = foreignDriver.Serial_DataBits
                     ' Parity letters map to the enum, and any letter other than N, O or E becomes
                     ' None.
-                    Select Case foreignDriver.Serial_Parity
+                    Select Case foreignDriver.Serial_Parity.ToUpper
                         Case "N"
                             drv.Serial_Parity = Globals.SerialParities.None
                         Case "O"
@@ -238,40 +238,41 @@ Public Class ImportForeignDriversDlg
             For Each foreignDriver As ForeignDrivers.ForeignDriver In ForeignDrivers.GetForeignDriversList
                 ' An error on one driver skips it, and the loop goes on to the next.
                 Try
-                    Dim f As New IO.StreamWriter(p & "\" & foreignDriver.Vendor & "_" & foreignDriver.Device & "_" & foreignDriver.Revision & ".drv2")
-                    f.WriteLine(_groupDriverHeader)
-                    f.WriteLine(_tokenDriverHeaderFileFormat & " = 0")
-                    f.WriteLine(_tokenDriverHeaderManufacturer & " = " & foreignDriver.Vendor)
-                    f.WriteLine(_tokenDriverHeaderModel & " = " & foreignDriver.Device)
-                    f.WriteLine(_tokenDriverHeaderRevision & " = " & foreignDriver.Revision)
-                    ' Every driver is exported with the Projector device type.
-                    f.WriteLine(_tokenDriverHeaderDeviceType & " = " & "Projector")
-                    f.WriteLine()
-                    Dim parityString As String
-                    ' The text format uses whole parity words, and unknown letters become None.
-                    Select Case foreignDriver.Serial_Parity.ToUpper
-                        Case "N"
-                            parityString = "None"
-                        Case "O"
-                            parityString = "Odd"
-                        Case "E"
-                            parityString = "Even"
-                        Case Else
-                            parityString = "None"
-                    End Select
-                    f.WriteLine(_groupSerialSettings)
-                    f.WriteLine(_tokenSerialBaudRate & " = " & foreignDriver.Serial_BaudRate)
-                    f.WriteLine(_tokenSerialDataBits & " = " & foreignDriver.Serial_DataBits)
-                    f.WriteLine(_tokenSerialParity & " = " & parityString)
-                    f.WriteLine(_tokenSerialStopBits & " = " & foreignDriver.Serial_StopBits)
-                    f.WriteLine()
-                    f.WriteLine(_groupSerialCommands)
+                    Using f As New IO.StreamWriter(p & "\" & foreignDriver.Vendor & "_" & foreignDriver.Device & "_" & foreignDriver.Revision & ".drv2")
+                        f.WriteLine(_groupDriverHeader)
+                        f.WriteLine(_tokenDriverHeaderFileFormat & " = 0")
+                        f.WriteLine(_tokenDriverHeaderManufacturer & " = " & foreignDriver.Vendor)
+                        f.WriteLine(_tokenDriverHeaderModel & " = " & foreignDriver.Device)
+                        f.WriteLine(_tokenDriverHeaderRevision & " = " & foreignDriver.Revision)
+                        ' Every driver is exported with the Projector device type.
+                        f.WriteLine(_tokenDriverHeaderDeviceType & " = " & "Projector")
+                        f.WriteLine()
+                        Dim parityString As String
+                        ' The text format uses whole parity words, and unknown letters become None.
+                        Select Case foreignDriver.Serial_Parity.ToUpper
+                            Case "N"
+                                parityString = "None"
+                            Case "O"
+                                parityString = "Odd"
+                            Case "E"
+                                parityString = "Even"
+                            Case Else
+                                parityString = "None"
+                        End Select
+                        f.WriteLine(_groupSerialSettings)
+                        f.WriteLine(_tokenSerialBaudRate & " = " & foreignDriver.Serial_BaudRate)
+                        f.WriteLine(_tokenSerialDataBits & " = " & foreignDriver.Serial_DataBits)
+                        f.WriteLine(_tokenSerialParity & " = " & parityString)
+                        f.WriteLine(_tokenSerialStopBits & " = " & foreignDriver.Serial_StopBits)
+                        f.WriteLine()
+                        f.WriteLine(_groupSerialCommands)
 
-                    For i As Integer = 0 To foreignDriver.SerialCommands.Count - 1
-                        f.WriteLine(foreignDriver.SerialCommands(i).Name & " = " & foreignDriver.SerialCommands(i).Data)
-                    Next i
-                    f.WriteLine()
-                    f.Close()
+                        For i As Integer = 0 To foreignDriver.SerialCommands.Count - 1
+                            f.WriteLine(foreignDriver.SerialCommands(i).Name & " = " & foreignDriver.SerialCommands(i).Data)
+                        Next i
+                        f.WriteLine()
+                        f.Close()
+                    End Using
 
                 Catch ex As Exception
 
