@@ -789,7 +789,6 @@ Partial Public Class ManageDriversDlg
             ' box shows Yes, No and Cancel buttons, which the cases below test.
             Select Case MsgBox("Update command data?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question Or MsgBoxStyle.AbortRetryIgnore)
                 Case MsgBoxResult.Yes
-                    isCommandDataDirty = False
                     UpdateCommandData()
                     isCommandDataDirty = False
                     Me.grpCommand.Focus()
@@ -820,13 +819,13 @@ Partial Public Class ManageDriversDlg
         End If
 
         ' Set command bytes
-        If (Me.lstIRCommands.SelectedIndex <> -1) Then
-            currentCommand = CType(Me.lstIRCommands.SelectedItem, Command)
-            currentCommand.SetBytes(bytesVector)
-        ElseIf (Me.lstSerialCommands.SelectedIndex <> -1) Then
+        If (Me.lstSerialCommands.SelectedIndex <> -1) Then
             Dim serialCommand As Command
             serialCommand = CType(Me.lstSerialCommands.SelectedItem, Command)
             serialCommand.SetBytes(bytesVector)
+        ElseIf (Me.lstIRCommands.SelectedIndex <> -1) Then
+            currentCommand = CType(Me.lstIRCommands.SelectedItem, Command)
+            currentCommand.SetBytes(bytesVector)
         End If
 
         isCommandDataDirty = False
