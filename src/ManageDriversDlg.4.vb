@@ -328,10 +328,10 @@ Partial Public Class ManageDriversDlg
             Else
                 bytes = Nothing
 
-                ' Only the button index is compared here. The first entry in the list for that
-                ' button is used, whatever its macro index.
+                ' The button index and the macro index are compared here. On an RC-84, buttons
+                ' from 13 up use the macro slot of the current bank; every other button uses macro 0.
                 For i = 0 To _deviceIRCommands.Count - 1
-                    If _deviceIRCommands(i)._buttonIndex = buttonGUI.Index - 1 Then
+                    If _deviceIRCommands(i)._buttonIndex = buttonGUI.Index - 1 And _deviceIRCommands(i)._macroIndex = If(frmMain.currentConfig.deviceProps.Family = DeviceFamilies.RC84 And buttonGUI.Index >= 13, _deviceBankIndex, 0) Then
                         bytes = _deviceIRCommands(i)._bytes
                         Exit For
                     End If
@@ -645,7 +645,7 @@ Partial Public Class ManageDriversDlg
         ' bits, stop bits.
         serial = New SerialPort(portName, baudRate, serialParity, dataBits, serialStopBits)
 
-        ' A failure to open the port or write to it ends the test with no message. Finally closes
+        ' A failure to open the port or write to it ends the test with a message. Finally closes
         ' the port if an exception left it open.
         Try
             serial.Open()
@@ -653,6 +653,7 @@ Partial Public Class ManageDriversDlg
             serial.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         Finally
             If serial.IsOpen Then
