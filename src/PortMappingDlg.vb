@@ -50,8 +50,8 @@ Public Class PortMappingDlg
         tblPorts.RowStyles.Clear()
 
         'Go over each available port and create fields for the port and name
-        For idx As Integer = 1 To portNames.Length - 1
-            ' The loop starts at 1, so the first entry of the array is never listed. Ports the
+        For idx As Integer = 0 To portNames.Length - 1
+            ' The loop starts at 0, so every entry of the array is checked. Ports the
             ' device does not support or that cannot be mapped are skipped here. Changing idx
             ' inside the For is allowed, and Next still adds one afterwards. The check after this
             ' loop stops once the array is used up.
@@ -66,7 +66,11 @@ Public Class PortMappingDlg
             'This is why we slice the names when comparing them
             portName = portNames(idx)
             portMapIndex = frmMain.currentConfig.GetPortMapIndex(portName)
-            portMap = New Globals.PortMap(frmMain.currentConfig.portMappings(portMapIndex))
+            If portMapIndex = -1 Then
+                portMap = New Globals.PortMap(portName)
+            Else
+                portMap = New Globals.PortMap(frmMain.currentConfig.portMappings(portMapIndex))
+            End If
 
             ' Ports are grouped by their name without the last two characters. For example "ABC01"
             ' and "ABC02" share "ABC" and stay together, while a following "XYZ01" gets a
