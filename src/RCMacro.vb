@@ -212,7 +212,7 @@ Public Class RCMacro
     End Sub
 
     Public Function GetCommand(ByVal commandIndex As Integer) As Command
-        If _commandsList Is Nothing OrElse commandIndex < 0 Or commandIndex >= _commandsList.Count Then
+        If _commandsList Is Nothing OrElse commandIndex < 0 OrElse commandIndex >= _commandsList.Count Then
             Return Nothing
         End If
         Return _commandsList(commandIndex)
@@ -420,6 +420,7 @@ End Class
         End If
         ' Cannot directly copy macros from other macro because the listbox.selectedIndexChanged handler doesn't trigger for the current selection
         Me.SetMode(otherButton.GetMode)
+        Me.AutoToggle = otherButton.AutoToggle
         ' The count is set before the index so that the copied index is clamped against the new
         ' count.
         Me.MacrosCount = otherButton.MacrosCount
