@@ -53,17 +53,15 @@ Public Class SiteManagerDlg
         DisconnectDevice()
 
         _activeIep = iep
-        _activeUdpClient = New UdpClient
 
         Dim message As Byte() = New Byte() {0, 0, &H0, &H0, &H0, &H0, &H0}
-        iep = New IPEndPoint(System.Net.IPAddress.Parse("192.168.1.39"), 2243)
+        iep = New IPEndPoint(iep.Address, 2243)
         _activeUdpClient = New UdpClient()
         _activeUdpClient.Connect(iep)
         _activeUdpClient.Send(message, 7)
 
-        ' The pending receive is stored so the callback and DisconnectDevice can end that same
-        ' operation.
-        _receiveReturnValue = _activeUdpClient.BeginReceive(AddressOf MessageReceivedCallback, Me)
+        ' The client is passed as state so the callback ends the receive on that same client.
+        _receiveReturnValue = _activeUdpClient.BeginReceive(AddressOf MessageReceivedCallback, _activeUdpClient)
     End Sub
 
     Private Sub DisconnectDevice()
@@ -75,8 +73,8 @@ Public Class SiteManagerDlg
             Exit Sub
         End If
 
-        _activeUdpClient.EndReceive(_receiveReturnValue, _activeIep)
         _activeUdpClient.Close()
+        _activeUdpClient = Nothing
     End Sub
 
     ''' <summary>
@@ -87,10 +85,19 @@ Public Class SiteManagerDlg
 
         'End the receive operation.
 
-        Dim receiveBytes As [Byte]() = _activeUdpClient.EndReceive(_receiveReturnValue, _activeIep)
+        Dim client As UdpClient = CType(result.AsyncState, UdpClient)
+        Dim remoteIep As IPEndPoint = Nothing
+        Dim receiveBytes As [Byte]() = Nothing
+        Try
+            receiveBytes = client.EndReceive(result, remoteIep)
 
-        'Restart the receive operation.
-        _receiveReturnValue = _activeUdpClient.BeginReceive(AddressOf MessageReceivedCallback, Me)
+            'Restart the receive operation.
+            _receiveReturnValue = client.BeginReceive(AddressOf MessageReceivedCallback, client)
+        Catch ex As ObjectDisposedException
+            Exit Sub
+        Catch ex As SocketException
+            Exit Sub
+        End Try
 
         Dim s As String = ""
         For i As Integer = 0 To (receiveBytes.Length - 1)
@@ -104,6 +111,10 @@ Public Class SiteManagerDlg
 
     Public Sub HandleMessage(ByVal message As String)
 
+        If lblHeader.InvokeRequired Then
+            lblHeader.BeginInvoke(New Action(Of String)(AddressOf HandleMessage), message)
+            Exit Sub
+        End If
         lblHeader.Text = message
 
     End Sub
@@ -411,6 +422,7 @@ Public Class SiteManagerDlg
             clear = True
         End If
         If (clear) Then
+            DisposePanelControls(pnl)
             pnl.Controls.Clear()
             Exit Sub
         End If
@@ -421,6 +433,7 @@ Public Class SiteManagerDlg
         Dim originLeft As Integer
         Dim originTop As Integer
 
+        DisposePanelControls(pnl)
         pnl.Controls.Clear()
         For Each btn As Globals.DeviceButtonGUI In dp.GUI.Buttons
             Dim pb As New Button
@@ -482,6 +495,16 @@ Public Class SiteManagerDlg
 
         pnl.BackColor = Color.Gray
 
+    End Sub
+
+    Private Sub DisposePanelControls(ByVal pnl As Panel)
+        ' The controls leave the panel before they are disposed.
+        Dim oldControls(pnl.Controls.Count - 1) As Control
+        pnl.Controls.CopyTo(oldControls, 0)
+        pnl.Controls.Clear()
+        For Each oldControl As Control In oldControls
+            oldControl.Dispose()
+        Next
     End Sub
 
     Private Sub RefreshDeviceKeyboard(ByVal pnl As Panel)
@@ -567,6 +590,7 @@ Public Class SiteManagerDlg
             tipDeviceButtonLabel.Active = False
         End If
         tipDeviceButtonLabel.RemoveAll()
+        tipDeviceButtonLabel.Dispose()
         ' A fresh inactive tooltip replaces the old one on every leave. MouseMove activates it
         ' again on the next button.
         tipDeviceButtonLabel = New ToolTip
