@@ -4,7 +4,7 @@ Public Class _Test
     Public text1 As String
 
     ' drag n drop vars
-    Private selItem As Integer
+    Private selItem As Integer = -1
 
     Private timer As Single
 
@@ -169,7 +169,14 @@ Public Class _Test
 
         ' This removes the previous model's keys so layouts never mix. Text that matches no model
         ' leaves the table empty.
+        Dim oldControls(tbl1.Controls.Count - 1) As Control
+        tbl1.Controls.CopyTo(oldControls, 0)
         tbl1.Controls.Clear()
+        For Each c As Control In oldControls
+            c.Dispose()
+            ' GenerateLabel gives each label a font of its own.
+            If TypeOf c Is Label Then c.Font.Dispose()
+        Next
 
         If ComboBox1.Text = "RC-8" Then
             tbl1.RowCount = 8
@@ -509,7 +516,9 @@ Public Class _Test
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
 
-        ProgressBar1.Value = ProgressBar1.Value + 1
+        If ProgressBar1.Value < ProgressBar1.Maximum Then
+            ProgressBar1.Value = ProgressBar1.Value + 1
+        End If
 
     End Sub
 
@@ -592,9 +601,9 @@ Public Class _Test
         TextBox14.Text = MousePosition.X & " : " & MousePosition.Y
 
 
-        ' MousePosition is in screen coordinates. The form's Location is subtracted before the
-        ' test against pnlSpring.Bounds.
-        If pnlSpring.Bounds.Contains(MousePosition.X - Me.Location.X, MousePosition.Y - Me.Location.Y) Then
+        ' MousePosition is in screen coordinates. It is converted to the client coordinates of
+        ' the panel's parent before the test against pnlSpring.Bounds.
+        If pnlSpring.Bounds.Contains(pnlSpring.Parent.PointToClient(MousePosition)) Then
             panelResizeDir = 1
         Else
             panelResizeDir = -1
