@@ -95,6 +95,8 @@ Public Class _Test2
         End If
     End Sub
 
+    Private treeImages As ImageList
+
     Private Sub btnRefreshTree_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefreshTree.Click
         Dim v As Globals.Vendor
         Dim d As Globals.Device
@@ -112,11 +114,19 @@ Public Class _Test2
         imgs = New ImageList()
         ' Relative paths resolve against the working directory. The tree is already cleared, so a
         ' missing icon leaves it empty.
-        imgs.Images.Add("i1", New Icon("telvilor_logo_white_on_red.ico"))
-        imgs.Images.Add("i2", New Icon("telvilor_logo_white_on_black.ico"))
-        imgs.Images.Add("i3", New Icon("telvilor_logo_white_on_gray.ico"))
+        Using ico As New Icon("telvilor_logo_white_on_red.ico")
+            imgs.Images.Add("i1", ico)
+        End Using
+        Using ico As New Icon("telvilor_logo_white_on_black.ico")
+            imgs.Images.Add("i2", ico)
+        End Using
+        Using ico As New Icon("telvilor_logo_white_on_gray.ico")
+            imgs.Images.Add("i3", ico)
+        End Using
 
         ta.ImageList = imgs
+        If treeImages IsNot Nothing Then treeImages.Dispose()
+        treeImages = imgs
         ta.ImageKey = Nothing
         ' Index 2 is "i3". Revision nodes override it with "i2".
         ta.SelectedImageIndex = 2
@@ -208,25 +218,32 @@ Public Class _Test2
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim input As PrintPreviewControl = PrintPreviewControl1
         ' Draws once onto the control surface; nothing here redraws it.
-        Dim g As Graphics = input.CreateGraphics()
-        g.DrawString("Hello World!", _
-            New Font(FontFamily.GenericSansSerif, 10, FontStyle.Bold), _
-            Brushes.Black, 0, 0)
+        Using g As Graphics = input.CreateGraphics()
+            Using f As New Font(FontFamily.GenericSansSerif, 10, FontStyle.Bold)
+                g.DrawString("Hello World!", _
+                    f, _
+                    Brushes.Black, 0, 0)
+            End Using
+        End Using
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         If (PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
-            Dim mypd As New System.Drawing.Printing.PrintDocument()
-            AddHandler mypd.PrintPage, AddressOf MyPrintPage
-            mypd.Print()
+            Using mypd As New System.Drawing.Printing.PrintDocument()
+                mypd.PrinterSettings = PrintDialog1.PrinterSettings
+                AddHandler mypd.PrintPage, AddressOf MyPrintPage
+                mypd.Print()
+            End Using
         End If
 
     End Sub
     Private Sub MyPrintPage(ByVal sender As Object, _
         ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
 
-        ev.Graphics.DrawString("Hello World!", _
-            New Font(FontFamily.GenericSansSerif, 10, FontStyle.Bold), _
-            Brushes.Black, 0, 0)
+        Using f As New Font(FontFamily.GenericSansSerif, 10, FontStyle.Bold)
+            ev.Graphics.DrawString("Hello World!", _
+                f, _
+                Brushes.Black, 0, 0)
+        End Using
     End Sub
 End Class
