@@ -12,7 +12,7 @@ Public Class _Test4
     End Sub
 
     ''' <summary>
-    ''' Returns Nothing only when the password is empty; callers then write or show nothing.
+    ''' Returns Nothing when the password is empty or the cryption fails; callers then write or show nothing.
     ''' </summary>
     Private Function DoCryption(ByVal bytes As Byte(), ByVal password As String, ByVal action As Encryption.CryptoAction) As Byte()
         If String.IsNullOrEmpty(password) Then
@@ -35,6 +35,7 @@ Public Class _Test4
         ' to the msDestination MemoryStream.
         If Not Encryption.EncryptOrDecrypt(msSource, password, action, msDestination) Then
             MsgBox("Cryption failed!")
+            Return Nothing
         End If
 
         ' An empty result stream gives a zero-length array here, not Nothing.
