@@ -16,6 +16,10 @@ Public Class dlgDeviceIP
     ''' <param name="sender">The sender.</param>
     ''' <param name="e">The System.EventArgs instance containing the event data.</param>
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
+        If details Is Nothing Then
+            Exit Sub
+        End If
+
         ' Update the local device detail with the values obtained on the form.
         details.name = txtName.Text
         details.ip = ipboxIP.IPaddress
@@ -53,9 +57,10 @@ Public Class dlgDeviceIP
                     Dim dFlags As Byte = &HFF
                     Dim dIRLearning As Byte = IIf(chkIRLearning.Checked, 1, 0)
                     Dim dButtonMacroOverride As Byte = IIf(chkButtonMacroOverride.Checked, 1, 0)
-                    ' The flags are sent only after the device has accepted the network settings.
+                    ' The flags are sent only after the device has accepted the network settings,
+                    ' and only when they could be read at load (no box left Indeterminate).
                     ' A "Set error" here still leaves the new IP in effect and isChanged set.
-                    If CommSocket.GetInstance.CommSetDeviceFlags(Nothing, dFlags, dIRLearning, dButtonMacroOverride) Then
+                    If chkIRLearning.CheckState = CheckState.Indeterminate OrElse chkButtonMacroOverride.CheckState = CheckState.Indeterminate OrElse CommSocket.GetInstance.CommSetDeviceFlags(Nothing, dFlags, dIRLearning, dButtonMacroOverride) Then
                         ' Device should have rebooted. Confirm.
                         MsgBox("Device set successfully", MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
                     Else
@@ -79,6 +84,7 @@ Public Class dlgDeviceIP
         Catch ex As ApplicationException
             ' Only ApplicationException is caught. After it, the form is re-enabled below.
             Console.WriteLine(ex.Message)
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
         End Try
 
         ' Allow user interaction with form.
@@ -87,6 +93,7 @@ Public Class dlgDeviceIP
 
     Private Sub dlgDeviceIP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         isChanged = False
+        details = Nothing
 
         Dim activeDevice As Globals.DeviceDetail = frmMain.GetDeviceDetail
         If activeDevice Is Nothing Then
@@ -100,6 +107,7 @@ Public Class dlgDeviceIP
         Dim b As Boolean
         dataR = CommSocket.GetInstance.CommIdentifyDevice(Nothing)
         If dataR Is Nothing Then
+            details = Nothing
             Exit Sub
         End If
 
@@ -115,7 +123,7 @@ Public Class dlgDeviceIP
         'Therefore, checking if the property is checked, and only changing its value.
         disableFlags = True
         isEthernetOptionEnabled = IIf(chkIRLearning.Checked, 1, 0)
-        isButtonMacroOverride = IIf(chkIRLearning.Checked, 1, 0)
+        isButtonMacroOverride = IIf(chkButtonMacroOverride.Checked, 1, 0)
         b = CommSocket.GetInstance.CommGetDeviceFlags(Nothing, disableFlags, isEthernetOptionEnabled, isButtonMacroOverride)
         If b Then
             chkIRLearning.Checked = isEthernetOptionEnabled
