@@ -178,9 +178,10 @@ Public Class dlgRemoteDeviceIP
         ApplySettingsToDevice()
     End Sub
     Private Sub btnDeviceRevert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeviceRevert.Click
-        ReadSettingsFromDevice()
-        ' Cleared after the read, for the same reason as the configuration revert.
-        SetDeviceApplyMarking(False)
+        If (ReadSettingsFromDevice() = True) Then
+            ' Cleared after the read, for the same reason as the configuration revert.
+            SetDeviceApplyMarking(False)
+        End If
     End Sub
     Private Sub btnDeviceDefaults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeviceDefaults.Click
         ResetDeviceSettings()
