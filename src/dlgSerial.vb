@@ -428,11 +428,10 @@ Public Class dlgSerial
 
     Private Sub btnDeviceRevert_Click(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles btnDeviceRevert.Click
-        ' The result is not checked. If the read fails, the boxes keep what they showed and the
-        ' marking is still cleared.
-        ReadSettingsFromDevice()
-
-        SetDeviceApplyMarking(False)
+        ' If the read fails, the boxes keep what they showed and the marking is left as it was.
+        If (ReadSettingsFromDevice()) Then
+            SetDeviceApplyMarking(False)
+        End If
     End Sub
 
     Private Sub btnDeviceDefaults_Click(ByVal sender As System.Object, _
