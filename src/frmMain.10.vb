@@ -262,7 +262,12 @@ Partial Public Class frmMain
         Me.ResetTableDevice()
 
         'remove all controls
+        Dim oldControls(Me.tblDevice.Controls.Count - 1) As Control
+        Me.tblDevice.Controls.CopyTo(oldControls, 0)
         Me.tblDevice.Controls.Clear()
+        For Each oldControl As Control In oldControls
+            oldControl.Dispose()
+        Next
         ' Clear the lookup collections along with the controls, so no index points at a control
         ' from the previous layout.
         Me.deviceButtons.Clear()
@@ -578,8 +583,9 @@ Partial Public Class frmMain
 
         ' The brush spans the whole client area while the fill is inset 3 px per side. A 40x30
         ' button is filled 34x24 from (3, 3).
-        Dim lgb As LinearGradientBrush = New LinearGradientBrush(DirectCast(sender, Button).ClientRectangle, firstColor, secondColor, 30.0F)
-        e.Graphics.FillRectangle(lgb, clientRectangle)
+        Using lgb As LinearGradientBrush = New LinearGradientBrush(DirectCast(sender, Button).ClientRectangle, firstColor, secondColor, 30.0F)
+            e.Graphics.FillRectangle(lgb, clientRectangle)
+        End Using
     End Sub
 
     Private Function GenerateButton(ByVal visualIndex As Integer) As Button
