@@ -428,9 +428,21 @@ Partial Public Class frmMain
             ' The Windows tftp client uses -i for a binary transfer. The file path is quoted so
             ' paths with spaces pass as one argument.
             Dim CommandLine As String = "-i " & deviceUDP_IP & " put """ & fileName & """"
-            System.Diagnostics.Process.Start(Program, CommandLine)
-            ' Process.Start returns once tftp is launched, not when the transfer ends.
-            MsgBox("Applet successfully loaded.", MsgBoxStyle.Critical)
+            Dim tftpProcess As System.Diagnostics.Process = System.Diagnostics.Process.Start(Program, CommandLine)
+            ' Process.Start returns once tftp is launched, so the transfer is awaited and its exit
+            ' code checked before reporting the result.
+            Dim transferOk As Boolean = False
+            If Not tftpProcess Is Nothing Then
+                tftpProcess.WaitForExit()
+                transferOk = (tftpProcess.ExitCode = 0)
+                tftpProcess.Close()
+            End If
+            If transferOk Then
+                MsgBox("Applet successfully loaded.", MsgBoxStyle.Critical)
+            Else
+                MsgBox("Error!" & vbNewLine & "Cannot upgrade applet:" & vbNewLine & _
+                       "The transfer to the device failed.", MsgBoxStyle.Critical)
+            End If
         Else
             MsgBox("Error!" & vbNewLine & "Cannot upgrade applet:" & vbNewLine & _
                    "Must have connection with the device via Ethernet.", MsgBoxStyle.Critical)
