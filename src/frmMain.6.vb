@@ -64,12 +64,12 @@ Partial Public Class frmMain
                 ' by 10, so 250 becomes 25.
                 strDelay = Math.Round(strDelay * 100)
             Else
-                strDelay = strDelay / 10
+                strDelay = Math.Round(strDelay / 10, MidpointRounding.AwayFromZero)
             End If
         End If
 
-        ' The delay is turned back into text and parsed as Integer. A value with a fraction, such
-        ' as 25.5, or one beyond Integer range, ends up as a delay of 0.
+        ' The delay is turned back into text and parsed as Integer. A value beyond Integer range
+        ' ends up as a delay of 0.
         If Not Integer.TryParse(CStr(strDelay), intDelay) Then
             intDelay = 0
         End If
@@ -766,7 +766,7 @@ Partial Public Class frmMain
             End If
         Catch e As ApplicationException
             Console.WriteLine(e.Message)
-            Return True
+            Return False
         End Try
 
 
