@@ -50,6 +50,7 @@ Partial Public Class frmMain
         Next
 
         If found = False Then
+            currentPortMap = Nothing
             If cmbxPorts.Items.Count > 0 Then
                 cmbxPorts.SelectedIndex = 0
             End If
@@ -80,9 +81,8 @@ Partial Public Class frmMain
         Me.cmbxDevices.SelectedIndex = Me.cmbxDevices.FindStringExact(driverDevice)
         Me.cmbxRevisions.SelectedIndex = Me.cmbxRevisions.FindStringExact(driverRevision)
 
-        ' currentPortMap is Nothing only when the port list is empty; when no entry matched, it
-        ' holds the last entry examined by the loop above. Relay and inner ports are matched by
-        ' command bytes rather than by name.
+        ' currentPortMap is Nothing when the port list is empty or when no entry matched. Relay
+        ' and inner ports are matched by command bytes rather than by name.
         If currentPortMap IsNot Nothing AndAlso (currentPortMap.IsRelayPort() Or currentPortMap.IsInnerPort()) Then
 
             For counter1 = 0 To Me.cmbxCommands.Items.Count - 1
@@ -94,7 +94,7 @@ Partial Public Class frmMain
         Else
             ' When the command has no stored name, it is looked up by its bytes in the default
             ' driver's revision.
-            If String.IsNullOrEmpty(commandString) = True AndAlso pMap.portDefaultDriver.GetRevision IsNot Nothing Then
+            If String.IsNullOrEmpty(commandString) = True AndAlso pMap IsNot Nothing AndAlso pMap.portDefaultDriver IsNot Nothing AndAlso pMap.portDefaultDriver.GetRevision IsNot Nothing Then
                 cmd1 = pMap.portDefaultDriver.GetRevision.GetCommandByBytes(lCommand.Bytes)
                 If cmd1 IsNot Nothing Then
                     commandString = cmd1.GetName
