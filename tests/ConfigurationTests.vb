@@ -16,6 +16,7 @@ Public Class ConfigurationTests
                 f.cmbxPorts.SelectedItem = Port("RELAY_1")
                 Type(f.txtDelay, "2.5")
                 f.btnDuplicate.PerformClick()
+                RCDevice.GetInstance().GetButton(47).SetLabel("Last")
                 Invoke("SaveConfiguration", file)
                 Reply(DialogResult.Yes)
                 f.NewConfigToolStripMenuItem.PerformClick()
@@ -27,6 +28,9 @@ Public Class ConfigurationTests
                 Assert.Equal(Globals.Ports.RELAY_1, Commands()(0).Port)
                 Assert.Equal(250, Commands()(1).Delay)
                 Assert.Equal("Power on", Commands()(1).Description)
+                Reply(DialogResult.Yes)
+                f.NewConfigToolStripMenuItem.PerformClick()
+                Assert.Equal("", RCDevice.GetInstance().GetButton(47).GetLabel())
             End Sub)
     End Sub
 

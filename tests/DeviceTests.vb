@@ -226,10 +226,16 @@ Public Class DeviceTests
                               Main().UpgradeAppletToolStripMenuItem.PerformClick()
                               Assert.Contains("Applet successfully loaded.", Seen.Last())
                           End Sub)
-                      ' The program does not wait for tftp; the panel has the file once tftp ends.
-                      WaitFor(Function() panel.Files.ContainsKey("MC.DAT"))
+                      ' The program waits for tftp, so the panel has the file by now.
                       Assert.Equal(content, panel.Files("MC.DAT"))
                   End Sub)
+        ' With the panel gone the transfer fails, and the user is told so.
+        Run(Sub()
+                ReplyFile(applet)
+                Reply(DialogResult.OK)
+                Main().UpgradeAppletToolStripMenuItem.PerformClick()
+                Assert.Contains("The transfer to the device failed.", Seen.Last())
+            End Sub)
     End Sub
 
     <Fact>

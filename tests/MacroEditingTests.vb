@@ -145,10 +145,12 @@ Public Class MacroEditingTests
                 Keypad(1).PerformClick()
                 Main().txtButtonLabel.Text = "One"
                 AddCommands("first")
+                RCDevice.GetInstance().GetButton(0).AutoToggle = False
                 OpenButtonMenu(5)
                 Main().SwapButtonMenuItem.PerformClick()
                 Main().ContextMenuDeviceButton.Close()
                 Assert.Equal("One", RCDevice.GetInstance().GetButton(4).GetLabel())
+                Assert.False(RCDevice.GetInstance().GetButton(4).AutoToggle)
                 Assert.Equal("first", RCDevice.GetInstance().GetButton(4).GetMacros()(0).GetCommands()(0).Description)
                 OpenButtonMenu(5)
                 Reply(DialogResult.Yes)
