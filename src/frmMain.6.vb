@@ -52,25 +52,25 @@ Partial Public Class frmMain
         cmd.SetCommand(cmbxCommands.Text)
 
         '.Delay
-        Dim strDelay As Double
+        Dim convertedDelay As Double
         Dim intDelay As Integer
 
-        strDelay = CDbl(txtDelay.Text)
-        If Not Double.TryParse(txtDelay.Text, strDelay) Then
-            strDelay = 0
+        convertedDelay = CDbl(txtDelay.Text)
+        If Not Double.TryParse(txtDelay.Text, convertedDelay) Then
+            convertedDelay = 0
         Else
             If rbnDelaySeconds.Checked Then
                 ' Seconds are stored in hundredths, so 1.5 becomes 150. Any other unit is divided
                 ' by 10, so 250 becomes 25.
-                strDelay = Math.Round(strDelay * 100)
+                convertedDelay = Math.Round(convertedDelay * 100)
             Else
-                strDelay = Math.Round(strDelay / 10, MidpointRounding.AwayFromZero)
+                convertedDelay = Math.Round(convertedDelay / 10, MidpointRounding.AwayFromZero)
             End If
         End If
 
         ' The delay is turned back into text and parsed as Integer. A value beyond Integer range
         ' ends up as a delay of 0.
-        If Not Integer.TryParse(CStr(strDelay), intDelay) Then
+        If Not Integer.TryParse(CStr(convertedDelay), intDelay) Then
             intDelay = 0
         End If
         cmd.SetDelay(intDelay)
