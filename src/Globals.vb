@@ -256,6 +256,19 @@ Public Module Globals
         Return frmMain.CompareCommandBytes(bytes1, bytes2)
     End Function
 
+    ''' <summary>
+    ''' Takes every control out of parent, then disposes it. Under Mono a control disposed while it
+    ''' is still in its parent leaves a back buffer whose finalizer throws when the program exits.
+    ''' </summary>
+    Public Sub RemoveAndDisposeControls(ByVal parent As Control)
+        Dim oldControls(parent.Controls.Count - 1) As Control
+        parent.Controls.CopyTo(oldControls, 0)
+        parent.Controls.Clear()
+        For Each oldControl As Control In oldControls
+            oldControl.Dispose()
+        Next
+    End Sub
+
     Public Function GetPortNamesSorted() As String()
         Dim names() As String = [Enum].GetNames(GetType(Ports))
         Array.Sort(names, StringComparer.Ordinal)

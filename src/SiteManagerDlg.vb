@@ -422,8 +422,7 @@ Public Class SiteManagerDlg
             clear = True
         End If
         If (clear) Then
-            DisposePanelControls(pnl)
-            pnl.Controls.Clear()
+            RemoveAndDisposeControls(pnl)
             Exit Sub
         End If
 
@@ -433,8 +432,7 @@ Public Class SiteManagerDlg
         Dim originLeft As Integer
         Dim originTop As Integer
 
-        DisposePanelControls(pnl)
-        pnl.Controls.Clear()
+        RemoveAndDisposeControls(pnl)
         For Each btn As Globals.DeviceButtonGUI In dp.GUI.Buttons
             Dim pb As New Button
             Dim btnText As String = CommSocket.GetInstance().CommGetButtonLabel(New ConnectionDetails(Globals.CommunicationMethods.Ethernet_UDP, selDev.IPAddress.ToString, 0), btn.Index)
@@ -495,16 +493,6 @@ Public Class SiteManagerDlg
 
         pnl.BackColor = Color.Gray
 
-    End Sub
-
-    Private Sub DisposePanelControls(ByVal pnl As Panel)
-        ' The controls leave the panel before they are disposed.
-        Dim oldControls(pnl.Controls.Count - 1) As Control
-        pnl.Controls.CopyTo(oldControls, 0)
-        pnl.Controls.Clear()
-        For Each oldControl As Control In oldControls
-            oldControl.Dispose()
-        Next
     End Sub
 
     Private Sub RefreshDeviceKeyboard(ByVal pnl As Panel)

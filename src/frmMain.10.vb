@@ -262,12 +262,7 @@ Partial Public Class frmMain
         Me.ResetTableDevice()
 
         'remove all controls
-        Dim oldControls(Me.tblDevice.Controls.Count - 1) As Control
-        Me.tblDevice.Controls.CopyTo(oldControls, 0)
-        Me.tblDevice.Controls.Clear()
-        For Each oldControl As Control In oldControls
-            oldControl.Dispose()
-        Next
+        RemoveAndDisposeControls(Me.tblDevice)
         ' Clear the lookup collections along with the controls, so no index points at a control
         ' from the previous layout.
         Me.deviceButtons.Clear()

@@ -767,12 +767,7 @@ Partial Public Class frmMain
         Dim oDevice As Globals.DeviceProperties = currentConfig.deviceProps
 
         pnlButtonLighting.SuspendLayout()
-        Dim oldControls(pnlButtonLighting.Controls.Count - 1) As Control
-        pnlButtonLighting.Controls.CopyTo(oldControls, 0)
-        pnlButtonLighting.Controls.Clear()
-        For Each oldControl As Control In oldControls
-            oldControl.Dispose()
-        Next
+        RemoveAndDisposeControls(pnlButtonLighting)
         For Each guiButton As Globals.DeviceButtonGUI In oDevice.GUI.Buttons
             Dim ctrlButton As New Button()
             ctrlButton.Size = guiButton.Dimensions
