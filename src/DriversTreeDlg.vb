@@ -235,7 +235,8 @@ Public Class DriversTreeDlg
                 If d IsNot Nothing Then
                     _selectedDriver.strRevision = CStr(d.GetName)
                 End If
-            ElseIf selectedNode.Level = DriverLevels.LEVEL_REVISION Then
+            ElseIf selectedNode.Level >= DriverLevels.LEVEL_REVISION Then
+                ' A command node below a revision gives that revision: DriverTreeNode takes three parts.
                 _selectedDriver = New Globals.DriverTreeNode(selectedNode.FullPath.Substring(selectedNode.FullPath.IndexOf("\") + 1))
             Else
                 _selectedDriver = Nothing

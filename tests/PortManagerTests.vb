@@ -94,4 +94,21 @@ Public Class PortManagerTests
         Assert.DoesNotContain("None", names(Globals.DeviceTypes.RC8IR))
     End Sub
 
+    <Fact>
+    Public Sub ACommandPickedInTheDriverTreeGivesTheRevisionThatHoldsIt()
+        StartProgram()
+        Run(Sub()
+                Drivers.GetInstance().Vendors.Add(New Globals.Vendor(New Globals.DriverFile With {.Vendor = "Acme", .Device = "Beamer", .Revision = "A", .SerParams = New Globals.SerialParams(), .Commands = New List(Of Command) From {New Command("Power", New Byte() {1})}}))
+                Using tree As New DriversTreeDlg()
+                    ReplyWith(Sub(f)
+                                  tree.chkLatestRevision.Checked = False
+                                  tree.treeDrivers.SelectedNode = tree.treeDrivers.Nodes(0).Nodes(0).Nodes(0).Nodes(0).Nodes(0)
+                                  tree.OK_Button.PerformClick()
+                              End Sub)
+                    Assert.Equal(DialogResult.OK, tree.ShowDialog(Nothing, True, DriversTreeDlg.DriverLevels.LEVEL_DEVICE, False, True))
+                    Assert.Equal("Acme | Beamer | A", tree.GetSelectedDriver().ToString())
+                End Using
+            End Sub)
+    End Sub
+
 End Class
