@@ -26,6 +26,10 @@ Public Class _Test
         t4.Text = "test4"
         t5.Text = "test5"
 
+        ' The spring panel opens from its designed size to 175 px wide.
+        panelOriginalSize = pnlSpring.Size
+        panelMaxSize = New Size(175, pnlSpring.Height)
+
 
     End Sub
 

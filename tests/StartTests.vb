@@ -33,4 +33,22 @@ Public Class StartTests
         Assert.True(IO.File.Exists(IO.Path.Combine(other, "Settings2.xml")))
     End Sub
 
+    <Fact>
+    Public Sub TheTestFormsSpringPanelKeepsItsHeightAsItsTimerTicks()
+        StartProgram()
+        Dim form As _Test = Nothing
+        Dim shown As Drawing.Size
+        Run(Sub()
+                form = New _Test()
+                form.Show()
+                shown = form.pnlSpring.Size
+            End Sub)
+        Threading.Thread.Sleep(300)
+        Run(Sub()
+                Assert.Equal(shown.Height, form.pnlSpring.Height)
+                Assert.InRange(form.pnlSpring.Width, shown.Width, 175)
+                form.Close()
+            End Sub)
+    End Sub
+
 End Class
